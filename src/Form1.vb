@@ -104,9 +104,9 @@ Public Class Form1
     Private Sub 妹ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 妹ToolStripMenuItem.Click
 
         Randomize()
-        ' With 5 lines and Rnd() = 0.5, the index is 0.5 * 5 - 1 = 1.5, which CInt rounds to even,
-        ' giving 2.
-        Dim iii As Integer = CInt(Rnd() * SisMsg.Items.Count - 1)
+        ' With 5 lines and Rnd() = 0.5, the index is Int(0.5 * 5) = 2; Rnd() is below 1, so the
+        ' index runs from 0 to Count - 1, each line equally likely.
+        Dim iii As Integer = Int(Rnd() * SisMsg.Items.Count)
 
         SisMsg.SelectedIndex = iii
 
