@@ -12,6 +12,14 @@ Public Class FormTests
         GetType(Form1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
     End Sub
 
+    '起動時と同じく My.MyApplication.OnCreateMainForm が決める主フォーム
+    Private Shared Function StartupForm() As Form1
+        Dim appType = GetType(Form1).Assembly.GetType("WindowsApplication1.My.MyApplication")
+        Dim app = Activator.CreateInstance(appType, True)
+        appType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+        Return DirectCast(appType.GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(app), Form1)
+    End Function
+
     <Fact>
     Sub StartOpensWindowWithLoadDone()
         WithForm(
@@ -22,7 +30,7 @@ Public Class FormTests
                 Assert.Same(Ctl(Of TextBox)(f, "Cnt1"), DirectCast(Field(f, "CntAry"), TextBox())(0))
                 Dim lines = File.ReadAllLines(Path.Combine(My.Application.Info.DirectoryPath, "Imoto.txt"))
                 Assert.Equal(lines, DirectCast(Field(f, "SisMsg"), ListBox).Items.Cast(Of String)())
-            End Sub)
+            End Sub, AddressOf StartupForm)
     End Sub
 
     <Fact>

@@ -7,13 +7,13 @@ Imports System.Threading
 'Form1 を画面に出したまま試すための手助け
 Module Ui
 
-    'body を STA スレッドで、表示した Form1 に対して実行する
-    Sub WithForm(ByVal body As Action(Of Form1))
+    'body を STA スレッドで、表示した Form1 (create があればそれが作るもの) に対して実行する
+    Sub WithForm(ByVal body As Action(Of Form1), Optional ByVal create As Func(Of Form1) = Nothing)
         Dim err As Exception = Nothing
         Dim t As New Thread(
             Sub()
                 Try
-                    Using f As New Form1()
+                    Using f As Form1 = If(create Is Nothing, New Form1(), create())
                         f.Show()
                         Application.DoEvents()
                         body(f)
