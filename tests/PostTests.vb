@@ -24,8 +24,8 @@ Public Class PostTests
         Return Ctl(Of StatusStrip)(f, "StatusStrip1").Items(0).Text
     End Function
 
-    Private Function Message(ByVal request As String) As String
-        Return HttpUtility.ParseQueryString(request.Substring(request.IndexOf(vbCrLf & vbCrLf) + 4), Sjis)("MESSAGE")
+    Private Function Fields(ByVal request As String) As Specialized.NameValueCollection
+        Return HttpUtility.ParseQueryString(request.Substring(request.IndexOf(vbCrLf & vbCrLf) + 4), Sjis)
     End Function
 
     <Fact>
@@ -42,10 +42,10 @@ Public Class PostTests
                     & "Set-Cookie: HAP=hap1; expires=Tue, 22-Dec-2026 00:00:00 GMT; path=/" & vbCrLf _
                     & "Connection: close" & vbCrLf & vbCrLf & "<html><!-- 2ch_X:cookie --></html>")
                 Assert.StartsWith("POST /test/bbs.cgi HTTP/1.0" & vbCrLf & "Host: live24.2ch.net" & vbCrLf, first)
-                Dim fields = HttpUtility.ParseQueryString(first.Substring(first.IndexOf(vbCrLf & vbCrLf) + 4), Sjis)
-                Assert.Equal("livevenus", fields("bbs"))
-                Assert.Equal("1234567890", fields("key"))
-                Assert.Equal("葬儀屋「今日もｗｗ」" & vbCrLf & "落下 2" & vbCrLf & "溶岩 3" & vbCrLf & "合計5ティウンｗｗ", fields("MESSAGE"))
+                Dim sent = Fields(first)
+                Assert.Equal("livevenus", sent("bbs"))
+                Assert.Equal("1234567890", sent("key"))
+                Assert.Equal("葬儀屋「今日もｗｗ」" & vbCrLf & "落下 2" & vbCrLf & "溶岩 3" & vbCrLf & "合計5ティウンｗｗ", sent("MESSAGE"))
                 Assert.DoesNotContain("Cookie:", first)
                 Assert.Equal({"p%20o n", "hap1"}, File.ReadAllLines(Path.Combine(Folder, "data", "pon.txt")))
                 Assert.Equal("クッキー食べてたの。ごめんね、もう一回実行してください。。", Status(f))
@@ -53,7 +53,7 @@ Public Class PostTests
                 Ctl(Of CheckBox)(f, "CheckBox1").Checked = True
                 Dim second = Post(f, "HTTP/1.0 200 OK" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & "<html>書きこみました。</html>")
                 Assert.Contains("Cookie: PON=p%2520o+n; HAP=hap1" & vbCrLf, second)
-                Assert.Equal("葬儀屋「今日もｗｗ」" & vbCrLf & "落下 2" & vbCrLf & "溶岩 3" & vbCrLf, Message(second))
+                Assert.Equal("葬儀屋「今日もｗｗ」" & vbCrLf & "落下 2" & vbCrLf & "溶岩 3" & vbCrLf, Fields(second)("MESSAGE"))
                 Assert.Equal("書き込み成功しちゃったよ。", Status(f))
             End Sub)
     End Sub
