@@ -142,8 +142,8 @@ Public Class Form1
 
     '最終的に書き込み処理_out：Msgの文字列
     Sub kakiko()
-        ' Any runtime error below, including a failed connect or a missing pon.txt, jumps to L0
-        ' and shows its description.
+        ' Any runtime error below, including a failed connect or a missing pon.txt, jumps to L0,
+        ' which closes the socket, restores the cursor and shows its description.
         On Error GoTo L0
 
         Me.Cursor = System.Windows.Forms.Cursors.AppStarting
@@ -244,14 +244,18 @@ Public Class Form1
         ' The reply is read in 256-byte pieces until Receive returns 0. That happens when the
         ' server closes the connection, as "Connection: Close" asks.
         Dim Recv_Data(255) As Byte
+        Dim Recv_All As New System.IO.MemoryStream
         Do
             recv = Sock.Receive(Recv_Data, Recv_Data.Length, System.Net.Sockets.SocketFlags.None)
             If recv = 0 Then
                 Exit Do
             Else
-                ret = ret + r.GetString(Recv_Data, 0, recv)
+                Recv_All.Write(Recv_Data, 0, recv)
             End If
         Loop
+        ' The pieces are decoded together, so a two-byte character split between two reads stays
+        ' whole.
+        ret = r.GetString(Recv_All.ToArray())
 
         '切断  
         Sock.Shutdown(System.Net.Sockets.SocketShutdown.Both)
@@ -268,10 +272,12 @@ Public Class Form1
             pos1 = InStr(1, Cookie_PON, ";")
             Cookie_PON = Mid(Cookie_PON, 1, (pos1 - 1))
             FreeNum = FreeFile()
-            ' Output mode rewrites pon.txt with the PON value first, and the HAP step appends its
-            ' value after it. This keeps the line order that the reader expects.
+            ' Output mode rewrites pon.txt with the new PON value and the HAP value held so far,
+            ' and the HAP step rewrites it the same way, so the file keeps one pair in the order
+            ' that the reader expects.
             FileOpen(FreeNum, "data\pon.txt", OpenMode.Output)
             PrintLine(FreeNum, Cookie_PON)
+            PrintLine(FreeNum, Cookie_HAP)
             FileClose(FreeNum)
         End If
 
@@ -279,12 +285,13 @@ Public Class Form1
         pos = InStr(ret, "Set-Cookie: HAP=")
         If pos Then
             pos1 = InStr(pos, ret, ";")
-            Cookie_PON = Mid(ret, (pos + 16), (pos1 - pos))
-            pos1 = InStr(1, Cookie_PON, ";")
-            Cookie_PON = Mid(Cookie_PON, 1, (pos1 - 1))
+            Cookie_HAP = Mid(ret, (pos + 16), (pos1 - pos))
+            pos1 = InStr(1, Cookie_HAP, ";")
+            Cookie_HAP = Mid(Cookie_HAP, 1, (pos1 - 1))
             FreeNum = FreeFile()
-            FileOpen(FreeNum, "data\pon.txt", OpenMode.Append)
+            FileOpen(FreeNum, "data\pon.txt", OpenMode.Output)
             PrintLine(FreeNum, Cookie_PON)
+            PrintLine(FreeNum, Cookie_HAP)
             FileClose(FreeNum)
         End If
 
@@ -309,6 +316,8 @@ Public Class Form1
 
         'エラーハンドル  
 L0:
+        If Sock IsNot Nothing Then Sock.Close()
+        Me.Cursor = System.Windows.Forms.Cursors.Default
         MessageBox.Show("ローカルでのエラーだお。。" + Err.Description)
     End Sub
 
@@ -510,7 +519,8 @@ L0:
                         Exit For
                     End If
 
-                    sw.Write(ShiAry(i).Text & ",")
+                    ' The cause goes in quotes, its own quotes doubled, so a comma stays in its column.
+                    sw.Write("""" & ShiAry(i).Text.Replace("""", """""") & """" & ",")
 
                     '個数
                     sw.Write(CntAry(i).Text)
@@ -574,8 +584,8 @@ L0:
             Dim row As DataRow
             Dim ii As Integer = 0
 
-            ' Each CSV row fills the next screen row from the top. Exceptions are only written to
-            ' debug output, so a failed load leaves the fields as clearField left them.
+            ' Each CSV row fills the next screen row from the top. A failed load shows its message
+            ' and leaves the fields as clearField left them.
             For Each row In DT.Rows
                 '項目を分ける
                 ' カラム順に取り出す
@@ -590,6 +600,7 @@ L0:
 
         Catch ex As Exception
             Debug.Write(ex.Message)
+            MessageBox.Show(ex.Message)
         Finally
             If cmdAccess IsNot Nothing Then cmdAccess.Dispose()
             If conAccess IsNot Nothing Then conAccess.Dispose()

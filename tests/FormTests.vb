@@ -72,7 +72,7 @@ Public Class FormTests
                 SetRows(f, "落下", "2", "溶岩", "3", "", "0", "毒", "4")
                 Dim csv = Path.GetTempFileName()
                 Invoke(f, "FileMake", csv)
-                Assert.Equal("Shiin,Cnt" & vbCrLf & "落下,2" & vbCrLf & "溶岩,3" & vbCrLf,
+                Assert.Equal("Shiin,Cnt" & vbCrLf & """落下"",2" & vbCrLf & """溶岩"",3" & vbCrLf,
                              File.ReadAllText(csv, Text.Encoding.GetEncoding(932)))
                 File.Delete(csv)
             End Sub)
@@ -95,12 +95,12 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Sub OpenMissingFileLeavesFieldsCleared()
+    Sub OpenMissingFileSaysSoAndLeavesFieldsCleared()
         WithForm(
             Sub(f)
                 SetRows(f, "落下", "4")
                 Invoke(f, "clearField")
-                f.readFile(Path.GetTempPath(), "no-such-tally.csv")
+                Assert.Single(Boxes(Sub() f.readFile(Path.GetTempPath(), "no-such-tally.csv")))
                 Assert.Equal(Enumerable.Repeat({"", "0"}, 10).SelectMany(Function(r) r), GetRows(f))
             End Sub)
     End Sub

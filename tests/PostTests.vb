@@ -55,6 +55,12 @@ Public Class PostTests
                 Assert.Contains("Cookie: PON=p%2520o+n; HAP=hap1" & vbCrLf, second)
                 Assert.Equal("葬儀屋「今日もｗｗ」" & vbCrLf & "落下 2" & vbCrLf & "溶岩 3" & vbCrLf, Fields(second)("MESSAGE"))
                 Assert.Equal("書き込み成功しちゃったよ。", Status(f))
+
+                '片方のクッキーだけが来ても、pon.txt は PON と HAP の一組のまま
+                Post(f, "HTTP/1.0 200 OK" & vbCrLf & "Set-Cookie: HAP=hap2; path=/" & vbCrLf & vbCrLf & "<html>書きこみました。</html>")
+                Assert.Equal({"p%20o n", "hap2"}, File.ReadAllLines(Path.Combine(Folder, "data", "pon.txt")))
+                Post(f, "HTTP/1.0 200 OK" & vbCrLf & "Set-Cookie: PON=pon2; expires=Tue, 22-Dec-2026 00:00:00 GMT; path=/" & vbCrLf & vbCrLf & "<html>書きこみました。</html>")
+                Assert.Equal({"pon2", "hap2"}, File.ReadAllLines(Path.Combine(Folder, "data", "pon.txt")))
             End Sub)
     End Sub
 
