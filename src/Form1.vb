@@ -590,8 +590,8 @@ L0:
                 '項目を分ける
                 ' カラム順に取り出す
                 ' 適宜変えること
-                ShiAry(ii).Text = CStr(row.Item(0))
-                CntAry(ii).Text = CStr(row.Item(1))
+                ShiAry(ii).Text = CStr(row.Item(clm_cnt.Shiin))
+                CntAry(ii).Text = CStr(row.Item(clm_cnt.Cnt))
                 ii = ii + 1
             Next
 
