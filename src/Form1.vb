@@ -148,11 +148,11 @@ Public Class Form1
 
         Me.Cursor = System.Windows.Forms.Cursors.AppStarting
 
-        Dim r As System.Text.Encoding
+        Dim enc As System.Text.Encoding
         Dim Cookie_PON As String = ""
         Dim Cookie_HAP As String = ""
 
-        Dim IanaEP As System.Net.IPEndPoint
+        Dim ServerEP As System.Net.IPEndPoint
         Dim IpAddress As System.Net.IPAddress
         Dim recv As Integer
         Dim pos As Integer
@@ -172,7 +172,7 @@ Public Class Form1
         FileReader.Close()
 
         'shift_Jisエンコーディング  
-        r = System.Text.Encoding.GetEncoding(932)
+        enc = System.Text.Encoding.GetEncoding(932)
 
         '書き込み先サーバ名、ファイル  
         Const server As String = "live24.2ch.net"
@@ -182,17 +182,16 @@ Public Class Form1
         Dim strMsg As String
         strMsg = "bbs=livevenus" + "&key=" + TextBox1.Text
         strMsg = strMsg + "&time=1" _
-                + "&submit=" + System.Web.HttpUtility.UrlEncode("書き込む", r) _
-                + "&FROM=" + System.Web.HttpUtility.UrlEncode("以下、名無しにかわりましてVIPが実況します", r) _
-                + "&mail=" + System.Web.HttpUtility.UrlEncode("sage", r) _
-                + "&MESSAGE=" + System.Web.HttpUtility.UrlEncode(k_message, r) _
+                + "&submit=" + System.Web.HttpUtility.UrlEncode("書き込む", enc) _
+                + "&FROM=" + System.Web.HttpUtility.UrlEncode("以下、名無しにかわりましてVIPが実況します", enc) _
+                + "&mail=" + System.Web.HttpUtility.UrlEncode("sage", enc) _
+                + "&MESSAGE=" + System.Web.HttpUtility.UrlEncode(k_message, enc) _
                 + "&tepo=don"
 
         '送信する文字列と長さを求める
-        Dim buf As String = strMsg
-        ' Len counts characters; it matches the byte count sent only while buf is plain ASCII.
+        ' Len counts characters; it matches the byte count sent only while strMsg is plain ASCII.
         ' This holds for the URL-encoded fields but depends on what is typed in TextBox1.
-        Dim length As Integer = Len(buf)
+        Dim length As Integer = Len(strMsg)
 
         ' POSTメソッドのヘッダを作成  
         Dim dat As String
@@ -205,32 +204,32 @@ Public Class Form1
                 + "Referer: http://live24.2ch.net/test/read.cgi/livevenus/" + TextBox1.Text + "/" + vbCrLf _
                 + "Accept-Language: ja" + vbCrLf _
                 + "User-Agent: Monazilla/1.00" + vbCrLf _
-                + "Content-length: " & Len(buf) & vbCrLf _
-                + "Cookie: " + "PON=" + System.Web.HttpUtility.UrlEncode(Cookie_PON, r) + "; HAP=" + System.Web.HttpUtility.UrlEncode(Cookie_HAP, r) + vbCrLf _
+                + "Content-length: " & length & vbCrLf _
+                + "Cookie: " + "PON=" + System.Web.HttpUtility.UrlEncode(Cookie_PON, enc) + "; HAP=" + System.Web.HttpUtility.UrlEncode(Cookie_HAP, enc) + vbCrLf _
                 + "Connection: Close" + vbCrLf + vbCrLf _
-                + buf
+                + strMsg
         Else
             dat = "POST " + file + " HTTP/1.0" + vbCrLf _
                 + "Host: " + server + vbCrLf _
-                + "Content-length: " & Len(buf) & vbCrLf _
+                + "Content-length: " & length & vbCrLf _
                 + "Referer: http://live24.2ch.net/test/read.cgi/livevenus/" + TextBox1.Text + vbCrLf _
                 + "User-Agent: Monazilla/1.00" + vbCrLf _
                 + "Connection: Close" + vbCrLf + vbCrLf _
-                + buf
+                + strMsg
 
         End If
         ' Header and body are turned into bytes with the same code page 932 used for URL-encoding
         ' the fields.
-        Dim Buffer As Byte() = r.GetBytes(dat)
+        Dim Buffer As Byte() = enc.GetBytes(dat)
 
         'ソケットの作成  
         IpAddress = System.Net.Dns.Resolve(server).AddressList(0)
-        IanaEP = New System.Net.IPEndPoint(IpAddress, 80)
+        ServerEP = New System.Net.IPEndPoint(IpAddress, 80)
         Dim Sock As New System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork,
             System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp)
 
         '接続  
-        Sock.Connect(IanaEP)
+        Sock.Connect(ServerEP)
         If Sock.Connected = False Then
             MessageBox.Show("接続できませんでした。")
             Exit Sub
@@ -240,7 +239,6 @@ Public Class Form1
         Sock.Send(Buffer, Buffer.Length, System.Net.Sockets.SocketFlags.None)
 
         '受信  
-        ret = ""
         ' The reply is read in 256-byte pieces until Receive returns 0. That happens when the
         ' server closes the connection, as "Connection: Close" asks.
         Dim Recv_Data(255) As Byte
@@ -255,7 +253,7 @@ Public Class Form1
         Loop
         ' The pieces are decoded together, so a two-byte character split between two reads stays
         ' whole.
-        ret = r.GetString(Recv_All.ToArray())
+        ret = enc.GetString(Recv_All.ToArray())
 
         '切断  
         Sock.Shutdown(System.Net.Sockets.SocketShutdown.Both)
