@@ -106,9 +106,7 @@ Public Class Form1
         Randomize()
         ' With 5 lines and Rnd() = 0.5, the index is Int(0.5 * 5) = 2; Rnd() is below 1, so the
         ' index runs from 0 to Count - 1, each line equally likely.
-        Dim iii As Integer = Int(Rnd() * SisMsg.Items.Count)
-
-        SisMsg.SelectedIndex = iii
+        SisMsg.SelectedIndex = Int(Rnd() * SisMsg.Items.Count)
 
         MsgBox(SisMsg.Text)
 
@@ -122,7 +120,7 @@ Public Class Form1
 
         '妹の文章（選択されたゲームの文章）
         FreeNum = FreeFile()
-        FileOpen(FreeNum, My.Application.Info.DirectoryPath.ToString() & "\Imoto.txt", OpenMode.Input)
+        FileOpen(FreeNum, My.Application.Info.DirectoryPath & "\Imoto.txt", OpenMode.Input)
 
         i = 0
         ' This ListBox is never added to the form; it only holds one item per line of Imoto.txt.
@@ -325,7 +323,7 @@ L0:
         Dim strFileName As String
         Dim strFolderPath As String
 
-        OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath.ToString()
+        OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
         OpenFileDialog1.Filter =
         "CSV files (*.csv)|*.csv|All files (*.*)|*.*"
         ' Index 2 selects "All files", not the CSV filter.
@@ -456,7 +454,7 @@ L0:
         SaveFileDialog1.FileName = "XXXの死亡記録.csv"
 
         ' 初期表示されるフォルダ
-        SaveFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath.ToString()
+        SaveFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
         ' 保存時の拡張子
         SaveFileDialog1.Filter =
         "CSV files (*.csv)|*.csv|All files (*.*)|*.*"
